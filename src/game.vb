@@ -1,3 +1,4 @@
+Namespace Core
 Module Game
     ' Simple function to tally all survivors, both inside and outside.
     ' @return The total number of survivors.
@@ -121,3 +122,4 @@ Module Game
         Return score
     End Function
 End Module
+End Namespace
