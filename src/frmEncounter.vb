@@ -1,4 +1,4 @@
-Imports Core.Game
+Imports Zafehouse.Core.Game
 
 Public Class frmEncounter
     Dim Round As Integer = 1

@@ -1,4 +1,4 @@
-Imports Core.Game
+Imports Zafehouse.Core.Game
 
 Public Class frmEvents
     Dim Encounters As New List(Of EncounterItem)
@@ -72,14 +72,14 @@ Public Class frmEvents
             Dim ZomChance As Integer = ZombieChance()
             If RND.Next(1, 100) <= 45 And Encounter.Building.People.Count > 0 Then
                 zDescription = "Zombies have attacked a group of survivors outside during the night."
-                Encounter.EventType = EventTypes.RaidingParty
+                Encounter.EventType = EventTypes.NightAssault
             End If
         ElseIf FinalHour() And Encounter.Building.People.Count > 0 Then
             zDescription = "In a final display of frenzied hunger, a horde of zombies has attacked the raiding party."
-            Encounter.EventType = EventTypes.RaidingParty
+            Encounter.EventType = EventTypes.NightAssault
         ElseIf RaidEveryHour And Encounter.Building.People.Count > 0 Then
             zDescription = "The raiding party has ventured out for supplies."
-            Encounter.EventType = EventTypes.FrequentRaiding
+            Encounter.EventType = EventTypes.Raid
         End If
 
         ' An empty description means no raid happened this hour, and nothing is queued.
@@ -130,7 +130,7 @@ Public Class frmEvents
             ' Resetting LastAttack lowers this building's weight in the next hour.
             Buildings(I).LastAttack = 0
             Encounter.Description = zDescription
-            Encounter.EventType = EventTypes.ZombieAttack
+            Encounter.EventType = EventTypes.DefendBuilding
             Encounter.Building = Buildings(I)
             Encounters.Add(Encounter)
             ' This stops the loop when fewer buildings are secured than Max, so no index goes past
@@ -179,7 +179,7 @@ Public Class frmEvents
             If zDescription.Length > 0 Then
                 Dim Encounter As New EncounterItem
                 Encounter.Description = zDescription
-                Encounter.EventType = EventTypes.SecureBuilding
+                Encounter.EventType = EventTypes.SecureZone
                 Encounter.Building = B
                 Encounters.Add(Encounter)
             End If
