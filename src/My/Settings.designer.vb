@@ -38,6 +38,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.survivalgame.example")>  _
+        Public ReadOnly Property SiteAddress() As String
+            Get
+                Return CType(Me("SiteAddress"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
