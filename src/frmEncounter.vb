@@ -14,7 +14,8 @@ Public Class frmEncounter
     Dim DidFight As Boolean
 
     Private Sub Done_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Done.Click
-        ' The form disposes itself rather than closing, and focus returns to the events form.
+        ' The form closes and disposes itself, and focus returns to the events form.
+        Me.Close()
         Me.Dispose()
         frmEvents.Focus()
     End Sub

@@ -54,7 +54,7 @@ Public Class frmEvents
         Else
             HoursLeft -= 1
             ZombieMass += 2
-            Me.Dispose()
+            Me.Close()
             frmMain.Focus()
         End If
     End Sub
@@ -93,6 +93,7 @@ Public Class frmEvents
         HoursLeft -= 1
         ZombieMass += 2
         NightAssaultSuccess = False
+        Me.Close()
         Me.Dispose()
         frmMain.Focus()
     End Sub
@@ -195,6 +196,7 @@ Public Class frmEvents
                 Encounters.Remove(SelectedEncounter)
                 SelectedEncounter = Nothing
                 lb_Encounters.DataSource = Nothing
+                lb_Encounters.BindingContext = New BindingContext
                 lb_Encounters.DisplayMember = "GetDescription"
                 lb_Encounters.DataSource = Encounters
             Else
@@ -209,6 +211,7 @@ Public Class frmEvents
                     Encounters.Remove(SelectedEncounter)
                     SelectedEncounter = Nothing
                     lb_Encounters.DataSource = Nothing
+                    lb_Encounters.BindingContext = New BindingContext
                     lb_Encounters.DisplayMember = "GetDescription"
                     lb_Encounters.DataSource = Encounters
                 Else

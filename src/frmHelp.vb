@@ -2,6 +2,7 @@ Imports Zafehouse.Core
 
 Public Class frmHelp
     Private Sub btn_Done_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Done.Click
+        Me.Close()
         Me.Dispose()
         frmMain.Focus()
     End Sub

@@ -19,7 +19,7 @@ Public Class frmMain
 		InitialiseSupplies()
 		RefreshGeneralInfo()
 		DoDateTime()
-		Church.Select()
+		Church.PerformClick()
 		RefreshWeaponList()
 		lb_People.Focus()
 	End Sub
@@ -178,6 +178,7 @@ Public Class frmMain
 
 			lbl_LastAttack.Text = "Hours since last attack: " & .LastAttack
 			lb_PeopleInBuilding.DataSource = Nothing
+			lb_PeopleInBuilding.BindingContext = New BindingContext
 			lb_PeopleInBuilding.DisplayMember = "GetListState"
 			lb_PeopleInBuilding.DataSource = .People
 		End With
@@ -240,6 +241,8 @@ Public Class frmMain
 	Private Sub RefreshPeople()
 		lb_People.DataSource = Nothing
 		lb_PeopleInBuilding.DataSource = Nothing
+		lb_People.BindingContext = New BindingContext
+		lb_PeopleInBuilding.BindingContext = New BindingContext
 		lb_People.ValueMember = "GetListState"
 		lb_People.DisplayMember = "GetListState"
 		lb_People.DataSource = Game.Survivors

@@ -9,6 +9,7 @@ Public Class frmRaid
     Private Sub btn_Accept_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Accept.Click
         ' Priorities are already written to Core.Game on each click, so closing is all that is
         ' left.
+        Close()
         Dispose()
     End Sub
 

@@ -55,6 +55,7 @@ Public Class frmWinLose
     ' @param sender The button that was clicked
     ' @param e The event
     Private Sub btn_Quit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Quit.Click
+        Close()
         Dispose()
     End Sub
 
@@ -64,6 +65,7 @@ Public Class frmWinLose
     Private Sub btn_NewGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_NewGame.Click
         ' The flag is set before Dispose so it is already in place when the form closes.
         Core.Game.DoNewGame = True
+        Close()
         Dispose()
     End Sub
 
@@ -80,6 +82,7 @@ Public Class frmWinLose
     Private Sub btn_UploadScore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_UploadScore.Click
         ' The score is sent as text, and the form closes once the call returns.
         Core.ScoreUpload.DoScoreUpload(CStr(Score))
+        Close()
         Dispose()
     End Sub
 End Class
