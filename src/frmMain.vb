@@ -743,6 +743,7 @@ Public Class frmMain
 			frmWinLose.ShowDialog()
 		Else
 			ProcessBuildingBonuses()
+			DoSpecialBonuses()
 			RefreshPeople()
 			RefreshWeapons()
 			RefreshBuildingInfo()
@@ -775,7 +776,7 @@ Public Class frmMain
 	Private Sub DoSpecialBonuses()
 		' The bonus is granted once, when all six buildings are held; the flag blocks repeats.
 		If (Game.GetBuildingsHeld = 6) And Not Game.SpecialBonus_AllBuildingsHeld Then
-			Dim result As Integer = Game.RND.Next(3)
+			Dim result As Integer = Game.RND.Next(4)
 			Dim extraText As String = ""
 			Select Case result
 				Case 0
