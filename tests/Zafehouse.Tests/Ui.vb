@@ -23,17 +23,21 @@ Friend Module Ui
 
     Private Function StartPump() As Control
         Dim made As Control = Nothing
+        Dim failure As Exception = Nothing
         Dim ready As New ManualResetEventSlim
         Dim loopThread As New Thread(
             Sub()
-                made = New Control
-                made.CreateControl()
-                Dim handle As IntPtr = made.Handle
-                Dim ticker As New System.Windows.Forms.Timer With {.Interval = 20}
-                AddHandler ticker.Tick, AddressOf Tick
-                ticker.Start()
+                Try
+                    made = New Control
+                    Dim handle As IntPtr = made.Handle
+                    Dim ticker As New System.Windows.Forms.Timer With {.Interval = 20}
+                    AddHandler ticker.Tick, AddressOf Tick
+                    ticker.Start()
+                Catch ex As Exception
+                    failure = ex
+                End Try
                 ready.Set()
-                Do
+                Do While failure Is Nothing
                     Application.Run()
                 Loop
             End Sub)
@@ -41,6 +45,7 @@ Friend Module Ui
         loopThread.IsBackground = True
         loopThread.Start()
         ready.Wait()
+        If failure IsNot Nothing Then Throw New InvalidOperationException("The forms' thread could not start.", failure)
         PointAtNoSite()
         Return made
     End Function
