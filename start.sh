@@ -12,3 +12,5 @@ mono build/site/Site.exe $port "${SITE_VERSION:-1.8}" & site=$!
 trap 'kill $site' EXIT
 export PATH="$PWD/stubs:$PATH"
 if [ -n "$DISPLAY" ]; then mono build/game/Zafehouse.exe; else xvfb-run -a mono build/game/Zafehouse.exe; fi
+# "New game" restarts the game in a new process; the site stays up until that one ends too.
+while pgrep -f build/game/Zafehouse.exe > /dev/null; do sleep 1; done
