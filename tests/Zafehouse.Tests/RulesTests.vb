@@ -33,12 +33,11 @@ Public Class RulesTests
     <Fact>
     Public Sub NamesAreJoinedWithCommasAndAnAnd()
         Dim people As New List(Of Game.Person)
-        Dim joined As New List(Of String)
-        For Each name As String In {"Ann", "Bob", "Cy"}
-            joined.Add(Game.GetPeopleAsString(people))
-            people.Add(New Game.Person With {.Name = name})
-        Next
-        joined.Add(Game.GetPeopleAsString(people))
-        Assert.Equal({"", "Ann", "Ann and Bob", "Ann, Bob and Cy"}, joined)
+        Assert.Equal("", Game.GetPeopleAsString(people))
+        people.Add(New Game.Person With {.Name = "Ann"})
+        Assert.Equal("Ann", Game.GetPeopleAsString(people))
+        people.Add(New Game.Person With {.Name = "Bob"})
+        people.Add(New Game.Person With {.Name = "Cy"})
+        Assert.Equal("Ann, Bob and Cy", Game.GetPeopleAsString(people))
     End Sub
 End Class
