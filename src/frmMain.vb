@@ -252,6 +252,7 @@ Public Class frmMain
 	End Sub
 	Private Sub RefreshWeapons()
 		cb_Weapons.DataSource = Nothing
+		cb_Weapons.BindingContext = New BindingContext
 		cb_Weapons.DataSource = Game.Weapons
 		cb_Weapons.DisplayMember = "GetName"
 		' Index 0 stays valid because Fists remain in the pool: equip, best weapon and discard

@@ -57,6 +57,28 @@ Public Class SurvivorTests
     End Sub
 
     <Fact>
+    Public Sub EquippingAndDiscardingThePoolsLastWeaponKeepsTheGameGoing()
+        Ui.Run(Sub()
+                   Ui.NewGame()
+                   Dim gunner As Game.Person = Game.Survivors(2)
+                   With Ui.Main
+                       .lb_People.SelectedIndex = 2
+                       Ui.Raise(.lb_People, "OnKeyDown", New KeyEventArgs(Keys.ControlKey))
+                       Assert.Equal({"Fists", "Baseball bat", "Pistol"}, Pool())
+                       .lb_People.SelectedIndex = 2
+                       .cb_Weapons.SelectedIndex = 2
+                       .btn_Equip.PerformClick()
+                       Assert.Equal("Pistol", gunner.Weapon.Name)
+                       Assert.Equal({"Fists", "Baseball bat"}, Pool())
+                       .cb_Weapons.SelectedIndex = 1
+                       .btn_Discard.PerformClick()
+                       Assert.Equal({"Fists"}, Pool())
+                       Assert.Equal("Fists", .cb_Weapons.Text)
+                   End With
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LoadingAmmoTakesBoxesByTheWeaponsNeed()
         Ui.Run(Sub()
                    Ui.NewGame()
