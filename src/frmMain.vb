@@ -737,7 +737,6 @@ Public Class frmMain
 			frmWinLose.ShowDialog()
 		ElseIf Not (anySafeBuildings) Then
 			Game.GameLose = True
-			Game.SurvivorsLost += Game.Survivors.Count
 			frmWinLose.ShowDialog()
 		ElseIf Game.HoursLeft = 0 Then
 			Game.GameWin = True

@@ -12,7 +12,7 @@ Public Class EndTests
                Function(dialog)
                    Dim score As frmWinLose = TryCast(dialog, frmWinLose)
                    If score Is Nothing Then Return False
-                   shown.AddRange({score.Text, score.lbl_SurvivorsRescued.Text, score.lbl_BuildingsHeld.Text, score.lbl_Score.Text, "Score: " & (If(Game.GameWin, 250, 0) + Game.CalculateScore())})
+                   shown.AddRange({score.Text, score.lbl_SurvivorsRescued.Text, score.lbl_BuildingsHeld.Text, score.lbl_Score.Text, "Score: " & (If(Game.GameWin, 250, 0) + Game.CalculateScore()), score.lbl_SurvivorsLost.Text})
                    score.btn_Quit.PerformClick()
                    Return True
                End Function)
@@ -37,6 +37,7 @@ Public Class EndTests
         Dim noBuilding As List(Of String) = LastHour(Sub() Ui.Info("Church").Secured = False)
         Assert.Equal({"The survivors have perished.", "Survivors rescued: 0", "Buildings held: 0 / 6"}, noBuilding.Take(3))
         Assert.Equal(noBuilding(4), noBuilding(3))
+        Assert.Equal("Survivors lost: 4", noBuilding(5))
     End Sub
 
     <Fact>
