@@ -34,7 +34,10 @@ Public Class EndTests
     Public Sub TheGameIsLostWithNoSurvivorsOrNoSecuredBuilding()
         Dim noSurvivors As List(Of String) = LastHour(Sub() Game.Survivors.Clear())
         Assert.Equal({"The survivors have perished.", "Survivors rescued: 0", "Buildings held: 1 / 6"}, noSurvivors.Take(3))
-        Dim noBuilding As List(Of String) = LastHour(Sub() Ui.Info("Church").Secured = False)
+        Dim noBuilding As List(Of String) = LastHour(Sub()
+                                                         Ui.Info("Church").Secured = False
+                                                         Game.RaidEveryHour = False
+                                                     End Sub)
         Assert.Equal({"The survivors have perished.", "Survivors rescued: 0", "Buildings held: 0 / 6"}, noBuilding.Take(3))
         Assert.Equal(noBuilding(4), noBuilding(3))
         Assert.Equal("Survivors lost: 4", noBuilding(5))
