@@ -21,6 +21,7 @@ Public Class frmEncounter
     End Sub
 
     Private Sub frmEncounter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        KeepClientSize(Me)
         ' Sharp Eye only affects raids, so the bonus is counted only for them, at +2 per person.
         If SelectedEncounter.EventType = EventTypes.Raid Then
             For Each Person As Person In SelectedEncounter.Building.People

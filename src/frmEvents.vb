@@ -4,6 +4,7 @@ Public Class frmEvents
     Dim Encounters As New List(Of EncounterItem)
 
     Private Sub frmEvents_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        KeepClientSize(Me)
         ' SecureBuildings runs first because it adds one to every building's LastAttack, and
         ' ZombieAttacks then weighs that count.
         Call SecureBuildings()

@@ -1,6 +1,7 @@
 Public Class frmPromote
     ' Names the survivor and leaves only the skills they don't have yet.
     Private Sub frmPromote_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        KeepClientSize(Me)
         With Game.SurvivorToPromote
             lbl_Survivor.Text = .Name & " has gained experience. Choose a skill:"
             btn_Lucky.Enabled = Not .Promo_Lucky

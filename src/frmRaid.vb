@@ -14,6 +14,7 @@ Public Class frmRaid
     End Sub
 
     Private Sub frmRaid_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        KeepClientSize(Me)
         ' Setting Checked raises CheckedChanged only when the value differs from the designer
         ' default of True.
         cb_RaidHour.Checked = Core.Game.RaidEveryHour

@@ -218,6 +218,35 @@ Public Class HourTests
     End Sub
 
     <Fact>
+    Public Sub TheDialogsShowTheirButtonsWhole()
+        Dim shown As New HashSet(Of String)
+        Dim cut As New HashSet(Of String)
+        Ui.Run(Sub()
+                   Ui.NewGame()
+                   Game.ZombieMass = -20
+                   Game.Survivors(0).Experience = 7
+                   Ui.Main.btn_Raid.PerformClick()
+                   NextHour()
+               End Sub,
+               Function(dialog)
+                   If Not {GetType(frmEvents), GetType(frmEncounter), GetType(frmRaid), GetType(frmPromote)}.Contains(dialog.GetType()) Then Return False
+                   shown.Add(dialog.Name)
+                   For Each button As Button In dialog.Controls.OfType(Of Button)()
+                       If Not dialog.ClientRectangle.Contains(button.Bounds) Then cut.Add(button.Name)
+                   Next
+                   Dim raid As frmRaid = TryCast(dialog, frmRaid)
+                   If raid Is Nothing Then Return False
+                   ' Accept is enabled once three rewards are ranked, on the dialog's next check.
+                   For Each button As Button In {raid.btn_Weapons, raid.btn_Survivors, raid.btn_Water, raid.btn_Accept}
+                       If button.Enabled Then button.PerformClick()
+                   Next
+                   Return True
+               End Function)
+        Assert.Equal(4, shown.Count)
+        Assert.Empty(cut)
+    End Sub
+
+    <Fact>
     Public Sub HoldingAllSixBuildingsGrantsOneBonusOnce()
         Ui.Run(Sub()
                    Ui.NewGame()
