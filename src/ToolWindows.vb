@@ -1,8 +1,8 @@
 ' Under Mono a tool window without a control box is sized while its title is still empty, as the
-' designer sets Text last, so with a frame of neither caption bar nor border; once shown it draws
-' both inside that size, and the bottom of its client area is lost. The dialogs of that kind call
-' KeepClientSize in Load to take back the client size that the designer gave them. Windows sizes
-' them right and is left alone.
+' designer sets Text last, so with a thin border and no caption bar; once shown it draws the
+' caption bar and the full border inside that size, and the bottom of its client area is lost. The
+' dialogs of that kind call KeepClientSize in Load to take back the client size that the designer
+' gave them. Windows sizes them right and is left alone.
 Friend Module ToolWindows
     Public Sub KeepClientSize(ByVal dialog As Form)
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
