@@ -218,13 +218,16 @@ Public Class frmEncounter
                         Else
                             Time &= " watch as " & NumberOfZombies & " zombie(s) approach the " & SelectedEncounter.Building.Name & ". "
                         End If
-                        ' Each defender with Promo_Home removes one zombie before combat starts.
+                        ' Each defender with Promo_Home removes one zombie before combat starts. When
+                        ' they remove the whole group, the building is held without a fight.
                         If HomeBonus > 0 Then
+                            HomeBonus = Math.Min(HomeBonus, NumberOfZombies)
                             Time &= " The survivors are able to pick off " & HomeBonus & " zombie(s) before they reach the building. "
                             NumberOfZombies -= HomeBonus
+                            EncounterCompleted = NumberOfZombies = 0
                         End If
                     End If
-                Else
+                ElseIf NumberOfZombies > 0 Then
                     Time &= DoCombat()
                 End If
 

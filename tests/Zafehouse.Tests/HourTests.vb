@@ -160,6 +160,23 @@ Public Class HourTests
     End Sub
 
     <Fact>
+    Public Sub HomeDefendersWhoOutnumberTheGroupHoldTheBuildingWithoutAFight()
+        Ui.Run(Sub()
+                   Ui.NewGame()
+                   Game.RND = New FixedRolls(3)
+                   For Each defender As Game.Person In Game.Survivors
+                       defender.Promo_Home = True
+                   Next
+                   Ui.MoveInside("Church", Game.Survivors.ToArray())
+                   NextHour()
+                   Assert.Contains("pick off 3 zombie(s)", Ui.Logs(0))
+                   Assert.Contains("successfully defended the Church.", Ui.Outcomes)
+                   Assert.Equal(10, Ui.Info("Church").Reinforcement)
+                   Assert.Equal({0, 0, 3, 3}, Ui.Info("Church").People.Select(Function(p) p.Ammo))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AnUndefendedBuildingIsOverrun()
         Ui.Run(Sub()
                    Ui.NewGame()
