@@ -7,8 +7,11 @@ Public Class frmRaid
     Private Priority As Integer = 1
 
     Private Sub btn_Accept_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Accept.Click
-        ' Priorities are already written to Core.Game on each click, so closing is all that is
-        ' left.
+        ' Priorities are already written to Core.Game on each click; the one reward left unranked
+        ' takes the last rank, so no two share one.
+        For Each ctrl As Control In Me.Controls
+            If ctrl.Tag = "btn" And ctrl.Enabled Then CType(ctrl, Button).PerformClick()
+        Next
         Close()
         Dispose()
     End Sub

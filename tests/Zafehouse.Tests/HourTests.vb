@@ -15,7 +15,7 @@ Public Class HourTests
         Ui.Run(Sub()
                    Ui.NewGame()
                    Ui.Main.btn_Raid.PerformClick()
-                   Assert.Equal({1, 2, 3}, {Game.RaidPriority_Weapons, Game.RaidPriority_Survivors, Game.RaidPriority_MedicineWater})
+                   Assert.Equal({1, 2, 3, 4}, {Game.RaidPriority_Weapons, Game.RaidPriority_Survivors, Game.RaidPriority_MedicineWater, Game.RaidPriority_AmmoSupplies})
                    Assert.True(Game.RaidEveryHour)
                    Assert.True(Ui.Main.Enabled)
                    Game.Survivors.Clear()
