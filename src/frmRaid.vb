@@ -38,6 +38,8 @@ Public Class frmRaid
         For Each ctrl As Control In Me.Controls
             If ctrl.Tag = "btn" Then ctrl.Enabled = cb_RaidHour.Checked
         Next
+        ' Checking it again starts the ranking over, as Reset does.
+        If cb_RaidHour.Checked Then btn_Reset_Click(sender, e)
     End Sub
 
     Private Sub btn_Survivors_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Survivors.Click
