@@ -23,7 +23,7 @@ Public Class frmRaid
         cb_RaidHour.Checked = Core.Game.RaidEveryHour
 
         If Core.Game.Survivors.Count = 0 Then
-            cb_RaidHour.Enabled = False
+            cb_RaidHour.AutoCheck = False
             cb_RaidHour.Checked = False
         End If
 
@@ -98,7 +98,7 @@ Public Class frmRaid
     End Sub
 
     Private Sub cb_RaidHour_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cb_RaidHour.Click
-        If Not cb_RaidHour.Enabled Then MsgBox("You must assign people to patrol before this can be activated.")
+        If Not cb_RaidHour.AutoCheck Then MsgBox("You must assign people to patrol before this can be activated.")
     End Sub
 
 End Class
