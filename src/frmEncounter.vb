@@ -667,7 +667,7 @@ Public Class frmEncounter
                         If Person.Promo_Conserve Then
                             AmmoNeed -= 1
                         End If
-                        If Person.Ammo >= Person.Weapon.AmmoNeed Then
+                        If Person.Ammo >= AmmoNeed Then
                             Person.Ammo -= AmmoNeed
                         End If
                     End If
