@@ -349,11 +349,11 @@ Public Class frmMain
 					Game.Weapons.Remove(cb_Weapons.SelectedItem)
 					Game.Weapons.Add(tempWeapon)
 				End If
-				' Swapping to another weapon returns the carried ammo to the pool, since the load
-				' was sized by the old weapon's AmmoNeed.
-				Game.Ammo += equipTarget.Ammo
-				equipTarget.Ammo = 0
 			End If
+			' Swapping to another weapon or to fists returns the carried ammo to the pool, since
+			' the load was sized by the old weapon's AmmoNeed.
+			Game.Ammo += equipTarget.Ammo
+			equipTarget.Ammo = 0
 			RefreshPeople()
 			RefreshWeapons()
 			RefreshGeneralInfo()
