@@ -27,12 +27,12 @@ Partial Class frmHelp
         Me.btn_Done = New System.Windows.Forms.Button
         Me.txt_Document = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.btn_Zero = New System.Windows.Forms.Button
-        Me.Btn_One = New System.Windows.Forms.Button
-        Me.Button4 = New System.Windows.Forms.Button
-        Me.Button5 = New System.Windows.Forms.Button
-        Me.Button6 = New System.Windows.Forms.Button
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.btn_Overview = New System.Windows.Forms.Button
+        Me.btn_Weapons = New System.Windows.Forms.Button
+        Me.btn_Raiding = New System.Windows.Forms.Button
+        Me.btn_Survivors = New System.Windows.Forms.Button
+        Me.btn_Buildings = New System.Windows.Forms.Button
+        Me.btn_Resources = New System.Windows.Forms.Button
         Me.lbl_Site = New System.Windows.Forms.Label
         Me.lbl_VersionCheck = New System.Windows.Forms.Label
         Me.NewVersionTimer = New System.Windows.Forms.Timer(Me.components)
@@ -71,71 +71,71 @@ Partial Class frmHelp
         Me.Label1.TabIndex = 2
         Me.Label1.Text = "Zafehouse help documentation"
         '
-        'btn_Zero
+        'btn_Overview
         '
-        Me.btn_Zero.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.btn_Zero.Location = New System.Drawing.Point(8, 304)
-        Me.btn_Zero.Name = "btn_Zero"
-        Me.btn_Zero.Size = New System.Drawing.Size(304, 32)
-        Me.btn_Zero.TabIndex = 9
-        Me.btn_Zero.Tag = "helpOverview"
-        Me.btn_Zero.Text = "Overview"
-        Me.btn_Zero.UseVisualStyleBackColor = True
+        Me.btn_Overview.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.btn_Overview.Location = New System.Drawing.Point(8, 304)
+        Me.btn_Overview.Name = "btn_Overview"
+        Me.btn_Overview.Size = New System.Drawing.Size(304, 32)
+        Me.btn_Overview.TabIndex = 9
+        Me.btn_Overview.Tag = "helpOverview"
+        Me.btn_Overview.Text = "Overview"
+        Me.btn_Overview.UseVisualStyleBackColor = True
         '
-        'Btn_One
+        'btn_Weapons
         '
-        Me.Btn_One.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.Btn_One.Location = New System.Drawing.Point(320, 304)
-        Me.Btn_One.Name = "Btn_One"
-        Me.Btn_One.Size = New System.Drawing.Size(296, 32)
-        Me.Btn_One.TabIndex = 10
-        Me.Btn_One.Tag = "helpWeapons"
-        Me.Btn_One.Text = "Weapons"
-        Me.Btn_One.UseVisualStyleBackColor = True
+        Me.btn_Weapons.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.btn_Weapons.Location = New System.Drawing.Point(320, 304)
+        Me.btn_Weapons.Name = "btn_Weapons"
+        Me.btn_Weapons.Size = New System.Drawing.Size(296, 32)
+        Me.btn_Weapons.TabIndex = 10
+        Me.btn_Weapons.Tag = "helpWeapons"
+        Me.btn_Weapons.Text = "Weapons"
+        Me.btn_Weapons.UseVisualStyleBackColor = True
         '
-        'Button4
+        'btn_Raiding
         '
-        Me.Button4.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.Button4.Location = New System.Drawing.Point(320, 336)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(296, 32)
-        Me.Button4.TabIndex = 11
-        Me.Button4.Tag = "helpRaiding"
-        Me.Button4.Text = "Raiding"
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.btn_Raiding.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.btn_Raiding.Location = New System.Drawing.Point(320, 336)
+        Me.btn_Raiding.Name = "btn_Raiding"
+        Me.btn_Raiding.Size = New System.Drawing.Size(296, 32)
+        Me.btn_Raiding.TabIndex = 11
+        Me.btn_Raiding.Tag = "helpRaiding"
+        Me.btn_Raiding.Text = "Raiding"
+        Me.btn_Raiding.UseVisualStyleBackColor = True
         '
-        'Button5
+        'btn_Survivors
         '
-        Me.Button5.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.Button5.Location = New System.Drawing.Point(8, 336)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(304, 32)
-        Me.Button5.TabIndex = 12
-        Me.Button5.Tag = "helpSurvivors"
-        Me.Button5.Text = "Survivors"
-        Me.Button5.UseVisualStyleBackColor = True
+        Me.btn_Survivors.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.btn_Survivors.Location = New System.Drawing.Point(8, 336)
+        Me.btn_Survivors.Name = "btn_Survivors"
+        Me.btn_Survivors.Size = New System.Drawing.Size(304, 32)
+        Me.btn_Survivors.TabIndex = 12
+        Me.btn_Survivors.Tag = "helpSurvivors"
+        Me.btn_Survivors.Text = "Survivors"
+        Me.btn_Survivors.UseVisualStyleBackColor = True
         '
-        'Button6
+        'btn_Buildings
         '
-        Me.Button6.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.Button6.Location = New System.Drawing.Point(320, 368)
-        Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(296, 32)
-        Me.Button6.TabIndex = 13
-        Me.Button6.Tag = "helpBuildings"
-        Me.Button6.Text = "Buildings"
-        Me.Button6.UseVisualStyleBackColor = True
+        Me.btn_Buildings.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.btn_Buildings.Location = New System.Drawing.Point(320, 368)
+        Me.btn_Buildings.Name = "btn_Buildings"
+        Me.btn_Buildings.Size = New System.Drawing.Size(296, 32)
+        Me.btn_Buildings.TabIndex = 13
+        Me.btn_Buildings.Tag = "helpBuildings"
+        Me.btn_Buildings.Text = "Buildings"
+        Me.btn_Buildings.UseVisualStyleBackColor = True
         '
-        'Button1
+        'btn_Resources
         '
-        Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.Button1.Location = New System.Drawing.Point(8, 368)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(304, 32)
-        Me.Button1.TabIndex = 14
-        Me.Button1.Tag = "helpSurvivors"
-        Me.Button1.Text = "Resources"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btn_Resources.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.btn_Resources.Location = New System.Drawing.Point(8, 368)
+        Me.btn_Resources.Name = "btn_Resources"
+        Me.btn_Resources.Size = New System.Drawing.Size(304, 32)
+        Me.btn_Resources.TabIndex = 14
+        Me.btn_Resources.Tag = "helpSurvivors"
+        Me.btn_Resources.Text = "Resources"
+        Me.btn_Resources.UseVisualStyleBackColor = True
         '
         'lbl_Site
         '
@@ -177,12 +177,12 @@ Partial Class frmHelp
         Me.ClientSize = New System.Drawing.Size(624, 450)
         Me.Controls.Add(Me.lbl_VersionCheck)
         Me.Controls.Add(Me.lbl_Site)
-        Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.Button6)
-        Me.Controls.Add(Me.Button5)
-        Me.Controls.Add(Me.Button4)
-        Me.Controls.Add(Me.Btn_One)
-        Me.Controls.Add(Me.btn_Zero)
+        Me.Controls.Add(Me.btn_Resources)
+        Me.Controls.Add(Me.btn_Buildings)
+        Me.Controls.Add(Me.btn_Survivors)
+        Me.Controls.Add(Me.btn_Raiding)
+        Me.Controls.Add(Me.btn_Weapons)
+        Me.Controls.Add(Me.btn_Overview)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txt_Document)
         Me.Controls.Add(Me.btn_Done)
@@ -199,12 +199,12 @@ Partial Class frmHelp
     Friend WithEvents btn_Done As System.Windows.Forms.Button
     Friend WithEvents txt_Document As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents btn_Zero As System.Windows.Forms.Button
-    Friend WithEvents Btn_One As System.Windows.Forms.Button
-    Friend WithEvents Button4 As System.Windows.Forms.Button
-    Friend WithEvents Button5 As System.Windows.Forms.Button
-    Friend WithEvents Button6 As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btn_Overview As System.Windows.Forms.Button
+    Friend WithEvents btn_Weapons As System.Windows.Forms.Button
+    Friend WithEvents btn_Raiding As System.Windows.Forms.Button
+    Friend WithEvents btn_Survivors As System.Windows.Forms.Button
+    Friend WithEvents btn_Buildings As System.Windows.Forms.Button
+    Friend WithEvents btn_Resources As System.Windows.Forms.Button
     Friend WithEvents lbl_Site As System.Windows.Forms.Label
     Friend WithEvents lbl_VersionCheck As System.Windows.Forms.Label
     Friend WithEvents NewVersionTimer As System.Windows.Forms.Timer

@@ -12,27 +12,27 @@ Public Class frmHelp
         txt_Document.Text = frmHelp_Resource.helpOverview.Text
     End Sub
 
-    Private Sub Btn_One_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_One.Click
+    Private Sub btn_Weapons_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Weapons.Click
         txt_Document.Text = frmHelp_Resource.helpWeapons.Text
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub btn_Raiding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Raiding.Click
         txt_Document.Text = frmHelp_Resource.helpRaiding.Text
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btn_Resources_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Resources.Click
         txt_Document.Text = frmHelp_Resource.helpResources.Text
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub btn_Survivors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Survivors.Click
         txt_Document.Text = frmHelp_Resource.helpSurvivors.Text
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+    Private Sub btn_Buildings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Buildings.Click
         txt_Document.Text = frmHelp_Resource.helpBuildings.Text
     End Sub
 
-    Private Sub btn_Zero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Zero.Click
+    Private Sub btn_Overview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Overview.Click
         txt_Document.Text = frmHelp_Resource.helpOverview.Text
     End Sub
 

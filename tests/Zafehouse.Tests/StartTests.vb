@@ -35,7 +35,7 @@ Public Class StartTests
                Function(dialog)
                    Dim help As frmHelp = TryCast(dialog, frmHelp)
                    If help Is Nothing OrElse help.btn_Done.Text <> "Return to game" Then Return False
-                   For Each topic As Button In {help.btn_Zero, help.Btn_One, help.Button4, help.Button1, help.Button5, help.Button6}
+                   For Each topic As Button In {help.btn_Overview, help.btn_Weapons, help.btn_Raiding, help.btn_Resources, help.btn_Survivors, help.btn_Buildings}
                        topic.PerformClick()
                        pages.Add(help.txt_Document.Text)
                    Next
