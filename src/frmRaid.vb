@@ -56,14 +56,14 @@ Public Class frmRaid
         sender.Enabled = False
     End Sub
 
-    Private Sub btn_AmmoWater_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Ammo.Click
+    Private Sub btn_Ammo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Ammo.Click
         sender.text = "[" & Priority & "] " & sender.text
         Core.Game.RaidPriority_AmmoSupplies = Priority
         Priority += 1
         sender.Enabled = False
     End Sub
 
-    Private Sub btn_MedicineSupplies_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Water.Click
+    Private Sub btn_Water_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Water.Click
         sender.text = "[" & Priority & "] " & sender.text
         Core.Game.RaidPriority_MedicineWater = Priority
         Priority += 1
