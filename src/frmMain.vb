@@ -72,7 +72,7 @@ Public Class frmMain
 			Dim pnButtonProto As New RadioButton
 			Dim buildOffLeft As Integer
 			Dim buildOffTop As Integer
-			Dim lessonmelikeaninfantryman As Integer
+			Dim failedPlacements As Integer
 			Dim buildHeight As Integer = Game.RND.Next(70, 110)
 			Dim buildWidth As Integer = Game.RND.Next(80, 105)
 			Dim bInfo As New Game.BuildingInfo
@@ -111,8 +111,8 @@ Public Class frmMain
                 If notIntersect(pnButtonProto) Then
                     Exit Do
                 Else
-                    lessonmelikeaninfantryman += 1
-                    If lessonmelikeaninfantryman >= 100 Then
+                    failedPlacements += 1
+                    If failedPlacements >= 100 Then
                         pn_Property.Controls.Remove(pnButtonProto)
                         ' Decrementing the For variable makes the next pass retry the same
                         ' building name after 100 failed placements. The candidate button is
