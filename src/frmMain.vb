@@ -491,7 +491,6 @@ Public Class frmMain
 		End If
 	End Sub
 	Private Sub lb_People_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lb_People.KeyDown
-		Dim arg As New EventArgs
 		Select Case e.KeyCode
 			Case Keys.D1
 				LoadAmmo(1)
@@ -614,14 +613,12 @@ Public Class frmMain
 	End Function
 
 	Private Sub DoSurvivorsEvents()
-		Dim tempPerson As New Game.Person
 		' The counter is raised once before both loops and reset after them. Every survivor,
 		' outside or in a building, sees the same value of 4 in the drinking hour: in hours 1 to 3
 		' only starved survivors drink, and in hour 4 all do.
 		Game.TimeToDrink += 1
 		For Each survivor In Game.Survivors
-			tempPerson = survivor
-			tempPerson.Experience += 1
+			survivor.Experience += 1
 			' OutOfWater is reassigned for every survivor, so after both loops it holds the result
 			' for the last one processed.
 			Game.OutOfWater = DrinkWater(survivor)
@@ -629,8 +626,7 @@ Public Class frmMain
 		Next
 		For Each building As Control In pn_Property.Controls
 			For Each survivor In DirectCast(building.Tag, Game.BuildingInfo).People
-				tempPerson = survivor
-				tempPerson.Experience += 1
+				survivor.Experience += 1
 				Game.OutOfWater = DrinkWater(survivor)
 				DoPromotion(survivor)
 			Next
@@ -989,7 +985,6 @@ Public Class frmMain
     End Sub
 
     Private Sub lb_PeopleInBuilding_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lb_PeopleInBuilding.KeyDown
-        Dim arg As New EventArgs
         Select Case e.KeyCode
             Case Keys.D1
                 LoadAmmo(1)
