@@ -640,7 +640,7 @@ Public Class frmMain
 		Select Case CType(Survivor.Experience, Game.SurvivorLevels)
 			' Promotion is offered at 8, 16 and 24 experience; each survivor gains one point per
 			' hour in DoSurvivorsEvents.
-			Case 8, 16, 24
+			Case Game.SurvivorLevels.Seasoned, Game.SurvivorLevels.Veteran, Game.SurvivorLevels.Hardened
 				Game.SurvivorToPromote = Survivor
 				frmPromote.ShowDialog()
 		End Select
