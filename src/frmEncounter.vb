@@ -59,8 +59,6 @@ Public Class frmEncounter
         Dim Sec As String = RND.Next(0, 45)
         If Sec < 10 Then
             Sec = "0" & Sec
-        Else
-            Sec = Sec
         End If
         Return "[" & Hour & Min & Sec & "] "
     End Function
@@ -115,7 +113,7 @@ Public Class frmEncounter
         Return Reward
     End Function
 
-    Private Function ifChanceWithin(ByVal Chance As Integer, ByVal rewardType As Integer)
+    Private Function ifChanceWithin(ByVal Chance As Integer, ByVal rewardType As Integer) As Boolean
         ' Both bounds are inclusive. Column 0 of Priorities holds the low end of each reward
         ' type's range and column 1 the high end.
         If Chance >= Priorities(rewardType, 0) And Chance <= Priorities(rewardType, 1) Then
@@ -291,10 +289,9 @@ Public Class frmEncounter
         Dim Report As String = ""
         Dim ReportStarted As Boolean = True
         DidFight = True
-        ' WhosAttack is a Boolean compared with 0, so this branch runs when it is False. It starts
-        ' False and is flipped at the end of every call, so the survivors strike first and the two
-        ' sides then take turns round by round.
-        If WhosAttack = 0 Then
+        ' WhosAttack starts False and is flipped at the end of every call, so the survivors strike
+        ' first and the two sides then take turns round by round.
+        If Not WhosAttack Then
             For Each Person As Person In SelectedEncounter.Building.People
                 ' In a building defence with more than one point of fortification left, people
                 ' with melee weapons or empty guns wait at the entry and deal no damage. Only
