@@ -126,9 +126,9 @@ Public Class frmEncounter
     Private Sub ExecuteEvent()
         Dim Time As String = RoundAsTime()
 
-        Dim ThisOneThose As String = "approaches"
+        Dim ApproachVerb As String = "approaches"
         If SelectedEncounter.Building.People.Count > 1 Then
-            ThisOneThose = "approach"
+            ApproachVerb = "approach"
         End If
 
         Select Case SelectedEncounter.EventType
@@ -232,7 +232,7 @@ Public Class frmEncounter
             Case EventTypes.SecureZone
                 If Round = 1 Then
                     Time &= Game.GetPeopleAsString(SelectedEncounter.Building.People)
-                    Time &= " " & ThisOneThose & " the " & SelectedEncounter.Building.Name & "."
+                    Time &= " " & ApproachVerb & " the " & SelectedEncounter.Building.Name & "."
                 Else
                     ' Round 2 is always the entry line. Rounds 3 to 9 may start a fight, and round
                     ' 10 clears the building unless a fight is under way. Winning a fight also
@@ -423,8 +423,8 @@ Public Class frmEncounter
                     If SelectedEncounter.Building.People.Count = 0 Then Exit For
 
                     'Who the zombies are attacking
-                    Dim WhosAttacked As Integer = RND.Next(0, SelectedEncounter.Building.People.Count)
-                    Dim WhoAttacked As Person = SelectedEncounter.Building.People(WhosAttacked)
+                    Dim AttackedIndex As Integer = RND.Next(0, SelectedEncounter.Building.People.Count)
+                    Dim WhoAttacked As Person = SelectedEncounter.Building.People(AttackedIndex)
 
                     'Is the zombie attack successful
                     Dim RndAttack As Integer = RND.Next(1, 100)
