@@ -64,13 +64,11 @@ Public Class frmEvents
         Dim zDescription As String = ""
         Dim Encounter As New EncounterItem
         Encounter.Building = New BuildingInfo
-        Encounter.Building.People = New List(Of Person)
         ' People is the Survivors list itself, so changes made while resolving the raid apply to
         ' the real survivors.
         Encounter.Building.People = Survivors
 
         If IsNight() Then
-            Dim ZomChance As Integer = ZombieChance()
             If RND.Next(1, 100) <= 45 And Encounter.Building.People.Count > 0 Then
                 zDescription = "Zombies have attacked a group of survivors outside during the night."
                 Encounter.EventType = EventTypes.NightAssault
@@ -147,7 +145,7 @@ Public Class frmEvents
     Private Function SortHighestChance(ByVal Buildings As List(Of BuildingInfo)) As List(Of BuildingInfo)
         Dim I As Integer
         Dim J As Integer
-        Dim zBuilding As New BuildingInfo
+        Dim zBuilding As BuildingInfo
 
         For I = 0 To Buildings.Count - 1
             For J = I + 1 To Buildings.Count - 1
@@ -190,7 +188,7 @@ Public Class frmEvents
 
     Private Sub btn_PlayEncounter_Click(sender As System.Object, e As System.EventArgs) Handles btn_PlayEncounter.Click
         ' Informational entries are shown and removed at once, without opening frmEncounter.
-        If lb_Encounters.SelectedItem Is Nothing = False Then
+        If lb_Encounters.SelectedItem IsNot Nothing Then
             If lb_Encounters.SelectedItem.Eventtype = EventTypes.Informational Then
                 SelectedEncounter = CType(lb_Encounters.SelectedItem, EncounterItem)
                 tb_Results.Text += SelectedEncounter.Description
